@@ -212,27 +212,26 @@ Public Class ICUpdtADJ
             .Columns("doctype").Width = 50
             .Columns("docdate").Width = 75
             .Columns("docnumber").Width = 80
-            .Columns("TranNo").Width = 40
-            .Columns("LocaCode").Width = 40
-            .Columns("LocaDesc").Width = 100
-            .Columns("ItemCode").Width = 75
-            .Columns("ItemDesc").Width = 200
-            .Columns("Unit").Width = 40
-            .Columns("Qty").Width = 60
-            .Columns("Rate").Width = 75
-            .Columns("AMOUNT").Width = 75
-            .Columns("Adjustment").Width = 100
-            .Columns("TranType").Width = 100
-            .Columns("BatchId").Width = 200
-            .Columns("Qty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-            .Columns("Rate").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-            .Columns("AMOUNT").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Columns("tranno").Width = 40
+            .Columns("locacode").Width = 40
+            .Columns("locadesc").Width = 100
+            .Columns("itemcode").Width = 75
+            .Columns("itemdesc").Width = 200
+            .Columns("unit").Width = 40
+            .Columns("qty").Width = 60
+            .Columns("rate").Width = 75
+            .Columns("amount").Width = 75
+            .Columns("adjustment").Width = 100
+            .Columns("trantype").Width = 100
+            .Columns("batchid").Width = 200
+            .Columns("qty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Columns("rate").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Columns("amount").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         End With
-        ' Errors from Compute or from the conversion are skipped. When that happens, the box keeps
-        ' its previous text.
+        ' Errors from Compute are skipped. An empty list sums to DBNull, shown as empty boxes.
         On Error Resume Next
-        tQTY.Text = dtFindHelpData.Compute("sum(Qty)", "")
-        tamount.Text = dtFindHelpData.Compute("sum(AMOUNT)", "")
+        tQTY.Text = dtFindHelpData.Compute("sum(Qty)", "").ToString
+        tamount.Text = dtFindHelpData.Compute("sum(AMOUNT)", "").ToString
         On Error GoTo 0
         For i = 0 To FindGrid.Rows.Count - 1
             If IsDBNull(FindGrid.Rows(i).Cells("trantype").Value) Then
@@ -406,10 +405,8 @@ Public Class ICUpdtADJ
                                 If Len(Trim(FindGrid.Rows(j).Cells(i).Value)) <= 0 Then
                                     sb.Append("&nbsp")
                                 Else
-                                    ' The pattern "#,#00.00" always shows at least two integer
-                                    ' digits. For example, 5 prints as 05.00 and 1234.5 prints as
-                                    ' 1,234.50.
-                                    sb.Append(Format(Val(FindGrid.Rows(j).Cells(i).Value), "#,#00.00"))
+                                    ' For example, 5 prints as 5.00 and 1234.5 prints as 1,234.50.
+                                    sb.Append(Format(Val(FindGrid.Rows(j).Cells(i).Value), "#,##0.00"))
                                 End If
                             End If
                             sb.Append("</td>")
@@ -616,7 +613,7 @@ Public Class ICUpdtADJ
                             ' direction from drcrsign. It counts only stock transactions for this
                             ' item and location code, in every branch. The entry being deleted is
                             ' left out. So the result is the balance as it would stand after
-                            ' cancelling. Example: other rows +10 and -10 give 0, so deletion is
+                            ' cancelling. Example: other rows +10 and -12 give -2, so deletion is
                             ' refused.
                             mQuery = "select sum(abs(isnull(a.qty,0))*isnull(a.drcrsign,0)) as Stock "
                             mQuery = mQuery & "from (ictran" & sYearTag & " a left join icloca b on b.locacode=a.locacode) "
@@ -632,9 +629,9 @@ Public Class ICUpdtADJ
                                     mStock = Val(dtgetpur.Rows(0).Item("stock"))
                                 End If
                             End If
-                            ' A balance of exactly zero is refused too. So is the case where the
-                            ' query returns no row or a null sum, because mStock then stays 0.
-                            If mStock <= 0 Then
+                            ' Only a negative balance is refused. No row or a null sum leaves
+                            ' mStock at 0.
+                            If mStock < 0 Then
                                 Dim isquest As Object
                                 isquest = MsgBox("Balance would be in Negative, Deletion not allowed!", MsgBoxStyle.OkOnly, "WARNING")
                                 misErrors = misErrors + 1
