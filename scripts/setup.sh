@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Installs what is missing (Mono, libgdiplus, Xvfb, PostgreSQL), starts a local PostgreSQL on
+# Installs what is missing (Mono, libgdiplus, Xvfb, openbox, PostgreSQL), starts a local PostgreSQL on
 # localhost:5433 (data in /tmp/icupdtadj-pg) and creates database $1 with the schema, the SQL
 # Server stand-in and the demo rows, when it does not exist yet.
 set -euo pipefail
@@ -7,7 +7,7 @@ cd "$(dirname "$0")/.."
 db=$1
 sudo=""; [ "$(id -u)" = 0 ] || sudo=sudo
 need=()
-for p in mono-devel libgdiplus xvfb xauth postgresql; do dpkg -s $p >/dev/null 2>&1 || need+=($p); done
+for p in mono-devel libgdiplus xvfb xauth openbox postgresql; do dpkg -s $p >/dev/null 2>&1 || need+=($p); done
 if [ ${#need[@]} -gt 0 ]; then
   $sudo apt-get update -q
   DEBIAN_FRONTEND=noninteractive $sudo apt-get install -y -q --no-install-recommends "${need[@]}"
