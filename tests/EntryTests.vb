@@ -103,6 +103,20 @@ Public Class EntryTests
         Assert.AreEqual(0L, Query("select count(*) from ictran where iscancel=1"))
     End Sub
 
+    <Test> Public Sub Delete_FailedStepIsReported_EarlierStepStaysCancelled()
+        sStockCheck = 0
+        sYearTag = "_old"
+        Open()
+        Screen.FindGrid.CurrentCell = Screen.FindGrid.Rows(0).Cells(0)
+        OnNextForm(Sub(q)
+                       OnNextForm(Sub(m) Answer(m, "OK"))
+                       Answer(q, "Yes")
+                   End Sub)
+        Screen.BDel.PerformClick()
+        StringAssert.Contains("icbatchmast_old", Screen.txtMessage.Text)
+        Assert.AreEqual(1, Query("select iscancel from ictran where brancode=1 and tranno=3"))
+    End Sub
+
     ''' <summary>Fills the entry dialog as a user would and presses Save.</summary>
     Private Sub Save(ByVal f As Form, ByVal mItem As String, ByVal mLocation As String, ByVal mQty As String, ByVal mRate As String)
         Dim d = CType(f, ICUpdtADJAdd)

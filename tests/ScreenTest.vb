@@ -4,7 +4,7 @@
 ''' </summary>
 Public MustInherit Class ScreenTest
     Protected Screen As ICUPDTADJ.ICUpdtADJ
-    Private mFailure As Exception
+    Private mFailure As Exception, mTimers As New List(Of Timer)
 
     <SetUp> Public Sub LoadDemo()
         ICUPDTADJExample.Program.LoadSettings()
@@ -13,10 +13,13 @@ Public MustInherit Class ScreenTest
     End Sub
 
     <TearDown> Public Sub CloseAll()
+        mTimers.ForEach(Sub(t) t.Dispose())
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             f.Close()
         Next
-        If mFailure IsNot Nothing Then Throw New Exception("In a dialog: " & mFailure.Message, mFailure)
+        Dim failure = mFailure
+        mFailure = Nothing
+        If failure IsNot Nothing Then Throw New Exception("In a dialog: " & failure.Message, failure)
     End Sub
 
     Protected Sub Open()
@@ -25,35 +28,43 @@ Public MustInherit Class ScreenTest
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Runs act on the next form that opens (a dialog or a message box), inside its modal loop.</summary>
+    ''' <summary>
+    ''' Runs act on the next form that opens (a dialog or a message box), inside its modal loop. A form
+    ''' that is still open two seconds after act is closed as a failure, so a broken job cannot hang.
+    ''' </summary>
     Protected Sub OnNextForm(ByVal act As Action(Of Form))
         Dim known = Application.OpenForms.Cast(Of Form).ToList()
-        Tick(Function()
-                 Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso Not known.Contains(x))
-                 If f IsNot Nothing Then act(f)
-                 Return f IsNot Nothing
-             End Function)
+        Tick(100, Function()
+                      Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso Not known.Contains(x))
+                      If f Is Nothing Then Return False
+                      act(f)
+                      Tick(2000, Function()
+                                     If f.Visible Then Throw New Exception(f.Text & " stayed open")
+                                     Return True
+                                 End Function)
+                      Return True
+                  End Function)
     End Sub
 
     ''' <summary>Runs act on the next tick of the running message loop, after the keys sent before.</summary>
     Protected Sub After(ByVal act As Action)
-        Tick(Function()
-                 act()
-                 Return True
-             End Function)
+        Tick(100, Function()
+                      act()
+                      Return True
+                  End Function)
     End Sub
 
-    ''' <summary>Calls done on a timer until it returns True. A failure closes the newest form.</summary>
-    Private Sub Tick(ByVal done As Func(Of Boolean))
-        Dim t As New Timer With {.Interval = 100}
+    ''' <summary>Calls done on a timer until it returns True. A failure closes the newest open form.</summary>
+    Private Sub Tick(ByVal mInterval As Integer, ByVal done As Func(Of Boolean))
+        Dim t As New Timer With {.Interval = mInterval}
+        mTimers.Add(t)
         AddHandler t.Tick, Sub()
                                t.Stop()
                                Try
-                                   If done() Then t.Dispose() Else t.Start()
+                                   If Not done() Then t.Start()
                                Catch ex As Exception
                                    mFailure = ex
-                                   t.Dispose()
-                                   Application.OpenForms.Cast(Of Form).Last().Close()
+                                   Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Visible)?.Close()
                                End Try
                            End Sub
         t.Start()

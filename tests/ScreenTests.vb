@@ -16,9 +16,9 @@ Public Class ScreenTests
     End Sub
 
     <Test> Public Sub Buttons_FollowAccessFlags_AndAreHiddenWhenUpdateIsNotAllowed()
-        sAccess = "0101"
+        sAccess = "0110"
         Open()
-        Assert.AreEqual({False, True, False}, {Screen.BAddStock.Enabled, Screen.BLessStock.Enabled, Screen.BDel.Enabled})
+        Assert.AreEqual({False, True, True}, {Screen.BAddStock.Enabled, Screen.BLessStock.Enabled, Screen.BDel.Enabled})
         Screen.Close()
         sAccess = "1111"
         sICadj_update_allow = 0
@@ -51,13 +51,8 @@ Public Class ScreenTests
 
     <Test> Public Sub SwitchBranch_PickShowsThatBranch_ClosingTheListChangesNothing()
         Open()
-        Dim preselected As Integer = -1
-        OnNextForm(Sub(f)
-                       preselected = f.Controls.OfType(Of DataGridView).Single().CurrentRow.Index
-                       f.Close()
-                   End Sub)
+        OnNextForm(Sub(f) f.Close())
         Screen.cmdSwBranch.PerformClick()
-        Assert.AreEqual(0, preselected)
         Assert.AreEqual("1 - Main Branch", Screen.cmdSwBranch.Text)
         Assert.AreEqual({3, 2, 1}, Trannos())
         OnNextForm(Sub(f)
@@ -70,6 +65,14 @@ Public Class ScreenTests
         Assert.AreEqual({"City Store"}, Locations())
         Assert.AreEqual({1}, Trannos())
         Assert.AreEqual("City Store", Screen.FindGrid.Rows(0).Cells("locadesc").Value)
+        Dim preselected As Integer = -1
+        OnNextForm(Sub(f)
+                       preselected = f.Controls.OfType(Of DataGridView).Single().CurrentRow.Index
+                       f.Close()
+                   End Sub)
+        Screen.cmdSwBranch.PerformClick()
+        Assert.AreEqual(1, preselected)
+        Assert.AreEqual("2 - City Branch", Screen.cmdSwBranch.Text)
     End Sub
 
     <Test> Public Sub Preview_ShowsReportOfListedRowsWithTotals()
