@@ -5,7 +5,8 @@ Public Module HelpModule
     ''' <summary>
     ''' Shows the branches (adbranches) in a modal list with the row whose mRetField equals mValue
     ''' selected. Enter or a double-click returns the chosen row's mRetField as text; Esc or closing
-    ''' the list returns "".
+    ''' the list returns "". The other arguments (field, calling form, typed text, filter) are the
+    ''' caller's; the branch list needs none of them.
     ''' </summary>
     Public Function HelpShow(ByVal mHelpOn As String, ByVal mFormName As String, ByVal mText As String, ByVal mRetField As String, ByVal mValue As Double, ByVal mCond As String) As String
         Using frm As New HelpForm
