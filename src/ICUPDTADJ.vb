@@ -251,7 +251,7 @@ Public Class ICUpdtADJ
             FindGrid.ClearSelection()
             'find the row
             For vRow = 0 To FindGrid.Rows.Count - 1
-                If CStr(FindGrid.Rows(vRow).Cells("TranNo").Value).StartsWith(CStr(mtranno)) = True Then
+                If CStr(FindGrid.Rows(vRow).Cells("TranNo").Value) = CStr(mtranno) Then
                     FindGrid.FirstDisplayedScrollingRowIndex = vRow
                     FindGrid.Item(0, vRow).Selected = True
                     Exit For
@@ -296,6 +296,7 @@ Public Class ICUpdtADJ
             With myForm
                 .WebBrowser1.DocumentText = myString
                 .ShowDialog()
+                .Dispose()
             End With
         End If
     End Sub
@@ -461,6 +462,8 @@ Public Class ICUpdtADJ
         sb.Append("</td>")
         sb.Append("<td align='center' valign='top' style='border: solid 1px blue;'>")
         sb.Append("</td>")
+        sb.Append("<td align='center' valign='top' style='border: solid 1px blue;'>")
+        sb.Append("</td>")
         sb.Append("<td align='left' valign='top' style='border: solid 1px blue;'>")
         sb.Append("Total : ")
         sb.Append("</td>")
@@ -468,8 +471,6 @@ Public Class ICUpdtADJ
         sb.Append(Val(tQTY.Text))
         sb.Append("</td>")
         sb.Append("<td align='left' valign='top' style='border: solid 1px blue;'>")
-        sb.Append("</td>")
-        sb.Append("<td align='center' valign='top' style='border: solid 1px blue;'>")
         sb.Append("</td>")
         sb.Append("<td align='right' valign='top' style='border: solid 1px blue;'>")
         sb.Append(Val(tamount.Text))
