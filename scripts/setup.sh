@@ -22,7 +22,8 @@ if [ ! -s $pgdata/PG_VERSION ]; then
   "${as_pg[@]}" $pgbin/initdb -D $pgdata -U postgres --auth=trust >/dev/null
 fi
 if ! $pgbin/pg_isready -h localhost -p 5433 >/dev/null; then
-  "${as_pg[@]}" $pgbin/pg_ctl -D $pgdata -l $pgdata/server.log -o "-p 5433 -k /tmp -c listen_addresses=localhost" -w start >/dev/null
+  rm -f $pgdata/postmaster.pid # left by a machine that stopped without shutting the server down
+  "${as_pg[@]}" $pgbin/pg_ctl -D $pgdata -l $pgdata/server.log -o "-p 5433 -k $pgdata -c listen_addresses=localhost" -w start >/dev/null
 fi
 psql=(psql -X -q -v ON_ERROR_STOP=1 -h localhost -p 5433 -U postgres)
 if [ -z "$("${psql[@]}" -d postgres -tAc "select 1 from pg_database where datname='$db'")" ]; then
