@@ -1,4 +1,4 @@
-''' <summary>Add-Stock, Less-Stock, editing and deleting entries (J4-J7).</summary>
+''' <summary>Add-Stock, Less-Stock, editing and deleting entries.</summary>
 Public Class EntryTests
     Inherits ScreenTest
 

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>The screen's list, filters, branch switch, report, close and Enter key (J1-J3, J8-J10).</summary>
+''' <summary>The screen's list, filters, branch switch, report, close and Enter key.</summary>
 Public Class ScreenTests
     Inherits ScreenTest
 
