@@ -30,7 +30,7 @@ Public Class ICUpdtADJ
         Dim mRet As Boolean
         Select Case CType(msg.WParam.ToInt32(), System.Windows.Forms.Keys)
             Case Keys.Enter
-                Select Case ActiveControl.GetType.Name.Trim.ToString.ToUpper
+                Select Case ActiveControl.GetType.Name.Trim.ToUpper
                     Case "NumericUpDown".ToUpper
                         System.Windows.Forms.SendKeys.Send("{tab}")
                         mRet = True
@@ -67,9 +67,8 @@ Public Class ICUpdtADJ
 #End Region
 
     Private Sub ICUpdtADJ_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim mVersion As String = "", tVersion As Object, fVersion, mdllname As String
-        mdllname = Me.GetType().Assembly.GetName().Name
-        mdllname = mdllname & ".dll"
+        Dim mVersion As String = "", tVersion As Object, mdllname As String
+        mdllname = Me.GetType().Assembly.GetName().Name & ".dll"
         '++
         ' Check and display version info
         '--
@@ -96,7 +95,7 @@ Public Class ICUpdtADJ
         vochtype.Text = sFormpara
         ' The formatted string is converted back to a Date. So sDtFormatMMM must produce text the
         ' current culture can parse.
-        mCurrDate = Format(Date.Now, sDtFormatMMM).ToString
+        mCurrDate = Format(Date.Now, sDtFormatMMM)
         Me.KeyPreview = True
         '++
         ' Set the selected tab. 
@@ -161,7 +160,7 @@ Public Class ICUpdtADJ
         locadesc.Text = ""
     End Sub
     Private Sub Find_Now()
-        Dim nco, vRow As Integer, colwidth
+        Dim vRow As Integer
         With FindGrid.ColumnHeadersDefaultCellStyle
             .BackColor = Color.Navy
             .ForeColor = Color.White
@@ -202,7 +201,6 @@ Public Class ICUpdtADJ
         ' then document number descending, then TranNo and location code.
         mFindQuery = mFindQuery & "order by 2 desc,3 desc,4,5 "
 
-        dtFindHelpData = New DataTable("FindHelpData")
         dtFindHelpData = getdata(dsnCompType, dsnCompStr, mFindQuery)
         FindGrid.DataSource = dtFindHelpData.DefaultView
         FindGrid.ReadOnly = True
@@ -247,7 +245,6 @@ Public Class ICUpdtADJ
         ' Add Edit facility on 2023-06-29
         If sSelectedTranno <> 0 Then
             mtranno = sSelectedTranno
-            nco = FindGrid.Columns.Count
             FindGrid.ClearSelection()
             'find the row
             For vRow = 0 To FindGrid.Rows.Count - 1
@@ -283,14 +280,12 @@ Public Class ICUpdtADJ
         RefrPrnt(1)
     End Sub
     Private Sub RefrPrnt(destout As Integer)
-        Dim pdfname As String
         TabControl1.SelectedTab = TabPage1
         ' Values 1 and 2 both show the HTML preview. Any other value does nothing.
         If destout = 1 Or destout = 2 Then 'destout =1 then to screen
             Cursor = Cursors.AppStarting
             Dim myForm As ShowHTMLRpt
-            Dim myString As String = ""
-            myString = ConvertToHtmlFile()
+            Dim myString As String = ConvertToHtmlFile()
             Cursor = Cursors.Default
             myForm = New ShowHTMLRpt
             With myForm
@@ -336,9 +331,8 @@ Public Class ICUpdtADJ
     Private Sub FindGrid_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles FindGrid.DoubleClick
     End Sub
     Private Function ConvertToHtmlFile() As String
-        Dim issue_clm, mDtClm, mNumclm, fldsize, fldsizen As String
+        Dim issue_clm, mDtClm, mNumclm, fldsizen As String
         Dim i, j As Integer
-        Dim myString As String = ""
         Dim sb As New System.Text.StringBuilder
         sb.Append("<html xmlns='http://www.w3.org/1999/xhtml'>")
         sb.Append("<head>")
@@ -355,13 +349,9 @@ Public Class ICUpdtADJ
         sb.Append("<br />")
         sb.Append("<center><h5>" & scompnameprint & "</center></h5>")
         sb.Append("<center><h5>Stock Adjustments</center></h5>")
-        issue_clm = ""
         issue_clm = "ROWID,DOCTYPE,DOCDATE,DOCNUMBER,TRANNO,LOCACODE,LOCADESC,ITEMCODE,ITEMDESC,PKNGUNIT,QTY,BOX,PCS,RATE,AMOUNT,ADJUSTMENT,TRANTYPE"
-        mDtClm = ""
         mDtClm = "DOCDATE,PRODDATE,EXPDATE"
-        mNumclm = ""
         mNumclm = "ROWID,TRANNO"
-        fldsizen = ""
         fldsizen = "QTY,BOX,PCS,RATE,AMOUNT"
         sb.Append("<p class='ex1'>")
         sb.Append("<table width='100%' align='center' border='1px' cellpadding='5' cellspacing='0' ")
@@ -482,8 +472,7 @@ Public Class ICUpdtADJ
         sb.Append("</p>")
         sb.Append("</body>")
         sb.Append("</html>")
-        myString = sb.ToString()
-        Return myString
+        Return sb.ToString()
     End Function
 
     ''' <summary>
@@ -633,17 +622,14 @@ Public Class ICUpdtADJ
                             ' Only a negative balance is refused. No row or a null sum leaves
                             ' mStock at 0.
                             If mStock < 0 Then
-                                Dim isquest As Object
-                                isquest = MsgBox("Balance would be in Negative, Deletion not allowed!", MsgBoxStyle.OkOnly, "WARNING")
+                                MsgBox("Balance would be in Negative, Deletion not allowed!", MsgBoxStyle.OkOnly, "WARNING")
                                 misErrors = misErrors + 1
                             End If
                             If misErrors > 0 Then
                                 Exit Sub
                             End If
                         End If
-                        Dim isquest1 As Object
-                        isquest1 = MsgBox("Are You Sure, Delete this Entry?", MsgBoxStyle.YesNo, "Question")
-                        If isquest1 = MsgBoxResult.Yes Then
+                        If MsgBox("Are You Sure, Delete this Entry?", MsgBoxStyle.YesNo, "Question") = MsgBoxResult.Yes Then
                             misErrors = VariantType.Empty
                             mErrMessage = ""
                             ' Cancelling sets iscancel=1 and keeps the rows. Entry rows are
@@ -706,7 +692,6 @@ Public Class ICUpdtADJ
         Dim tmpbrandesc As String
         ' Switching is allowed only while AddMode is zero or less.
         If AddMode <= 0 Then
-            brachcode = ""
             brachcode = HelpModule.HelpShow("brancode", Me.Name, brancode.Text, "brancode", Val(brancode.Text), "")
             ' An empty result from the help lookup leaves the branch unchanged.
             If Len(Trim(brachcode)) > 0 Then
