@@ -269,7 +269,7 @@ Public Class ICUpdtADJ
     Private Sub FindItem_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Find_Now()
     End Sub
-    Private Sub OEUpdtSQT_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub ICUpdtADJ_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
     End Sub
 
 #Region "Print Report"
@@ -611,12 +611,12 @@ Public Class ICUpdtADJ
                             mQuery = mQuery & "and a.locacode=" & mlocacode & " "
                             mQuery = mQuery & "and not(a.brancode=" & Val(brancode.Text) & " and a.vochtype='" & Trim(vochtype.Text) & "' and "
                             mQuery = mQuery & "a.vochno='" & mdocnumber & "' and a.tranno=" & mtranno & ") "
-                            Dim dtgetpur As DataTable = getdata(dsnCompType, dsnCompStr, mQuery)
-                            If dtgetpur.Rows.Count <= 0 Then
+                            Dim dtgetstock As DataTable = getdata(dsnCompType, dsnCompStr, mQuery)
+                            If dtgetstock.Rows.Count <= 0 Then
                             Else
-                                If IsDBNull(dtgetpur.Rows(0).Item("stock")) Then
+                                If IsDBNull(dtgetstock.Rows(0).Item("stock")) Then
                                 Else
-                                    mStock = Val(dtgetpur.Rows(0).Item("stock"))
+                                    mStock = Val(dtgetstock.Rows(0).Item("stock"))
                                 End If
                             End If
                             ' Only a negative balance is refused. No row or a null sum leaves
